@@ -24,12 +24,12 @@ Public Class Form1
         Dim destinationFile2 As String
         ' Index 0 only shows the intro. It does not remove a pack copied earlier.
         If ComboBox1.SelectedIndex = 0 Then
-            PictureBox1.Image = Image.FromFile("Images\Call of Duty Ghosts.png")
+            PictureBox1.Image = Image.FromFile("Images/Call of Duty Ghosts.png")
             Label1.Text = "Choose Call of Duty Ghosts weapons to be played in Call of Duty 4 game"
         End If
 
         If ComboBox1.SelectedIndex = 1 Then
-            PictureBox1.Image = Image.FromFile("Images\CBJ-MS.png")
+            PictureBox1.Image = Image.FromFile("Images/CBJ-MS.png")
             Label1.Text = "In game: MP5 (all attachments) and AK-74u, Red Dot Sight"
 
             sourceFile2 = "Weapons Update\CBJ-MS\zz_weapons.iwd"
@@ -43,7 +43,7 @@ Public Class Form1
         End If
 
         If ComboBox1.SelectedIndex = 2 Then
-            PictureBox1.Image = Image.FromFile("Images\M27-IAR.png")
+            PictureBox1.Image = Image.FromFile("Images/M27-IAR.png")
             Label1.Text = "In game: M4 Carbine (without attachements, silencer, red dot sight, acog), MP5 without attachements"
 
             sourceFile2 = "Weapons Update\M27-IAR\zz_weapons.iwd"
@@ -53,7 +53,7 @@ Public Class Form1
         End If
 
         If ComboBox1.SelectedIndex = 3 Then
-            PictureBox1.Image = Image.FromFile("Images\AK-12.png")
+            PictureBox1.Image = Image.FromFile("Images/AK-12.png")
             Label1.Text = "In game: AK47 (all attachments)"
 
             sourceFile2 = "Weapons Update\AK-12\zz_weapons.iwd"
@@ -63,7 +63,7 @@ Public Class Form1
         End If
 
         If ComboBox1.SelectedIndex = 4 Then
-            PictureBox1.Image = Image.FromFile("Images\CZ-805 BRen.png")
+            PictureBox1.Image = Image.FromFile("Images/CZ-805 BRen.png")
             Label1.Text = "In game: M4 Carbine (without attachements, silencer, red dot sight, acog), MP5 without attachements"
 
             sourceFile2 = "Weapons Update\CZ-805 BRen\zz_weapons.iwd"
@@ -73,7 +73,7 @@ Public Class Form1
         End If
 
         If ComboBox1.SelectedIndex = 5 Then
-            PictureBox1.Image = Image.FromFile("Images\Remington R5.png")
+            PictureBox1.Image = Image.FromFile("Images/Remington R5.png")
             Label1.Text = "In game: M4 (without attachements, silencer, red dot sight, acog), MP5 without attachements"
 
             sourceFile2 = "Weapons Update\Remington R5\zz_weapons.iwd"
@@ -83,7 +83,7 @@ Public Class Form1
         End If
 
         If ComboBox1.SelectedIndex = 6 Then
-            PictureBox1.Image = Image.FromFile("Images\SC-2010.png")
+            PictureBox1.Image = Image.FromFile("Images/SC-2010.png")
             Label1.Text = "In game: M4 (without attachements, silencer, red dot sight, acog), mp5 without attachements, MP5 (red dot sight)"
 
             sourceFile2 = "Weapons Update\SC-2010\zz_weapons.iwd"
@@ -93,7 +93,7 @@ Public Class Form1
         End If
 
         If ComboBox1.SelectedIndex = 7 Then
-            PictureBox1.Image = Image.FromFile("Images\MSBS.png")
+            PictureBox1.Image = Image.FromFile("Images/MSBS.png")
             Label1.Text = "In game: M16A4 (all attachments)"
 
             sourceFile2 = "Weapons Update\MSBS\zz_weapons.iwd"
@@ -103,7 +103,7 @@ Public Class Form1
         End If
 
         If ComboBox1.SelectedIndex = 8 Then
-            PictureBox1.Image = Image.FromFile("Images\Honey Badger.png")
+            PictureBox1.Image = Image.FromFile("Images/Honey Badger.png")
             Label1.Text = "In game: M4 (without attachements, silencer, red dot sight, acog)"
 
             sourceFile2 = "Weapons Update\Honey Badger\zz_weapons.iwd"
@@ -113,7 +113,7 @@ Public Class Form1
         End If
 
         If ComboBox1.SelectedIndex = 9 Then
-            PictureBox1.Image = Image.FromFile("Images\Maverick.png")
+            PictureBox1.Image = Image.FromFile("Images/Maverick.png")
             Label1.Text = "In game: M4 (without attachements, silencer, red dot sight, acog), mp5 without attachements, MP5 without attachements"
 
             sourceFile2 = "Weapons Update\Maverick\zz_weapons.iwd"
@@ -123,7 +123,7 @@ Public Class Form1
         End If
 
         If ComboBox1.SelectedIndex = 10 Then
-            PictureBox1.Image = Image.FromFile("Images\Vepr.png")
+            PictureBox1.Image = Image.FromFile("Images/Vepr.png")
             Label1.Text = "In game: MP5 (all attachments)"
 
             sourceFile2 = "Weapons Update\Vepr\zz_weapons.iwd"
@@ -133,7 +133,7 @@ Public Class Form1
         End If
 
         If ComboBox1.SelectedIndex = 11 Then
-            PictureBox1.Image = Image.FromFile("Images\MTAR-X.png")
+            PictureBox1.Image = Image.FromFile("Images/MTAR-X.png")
             Label1.Text = "In game: AK-74u (all attachements), MP5 without attachements"
 
             sourceFile2 = "Weapons Update\MTAR-X\zz_weapons.iwd"
@@ -156,12 +156,12 @@ Public Class Form1
         ' read from Guns Update and 3–4 from Snipers Update, matching the line order of the list
         ' file.
         If ComboBox2.SelectedIndex = 0 Then
-            PictureBox2.Image = Image.FromFile("Images\Call of Duty Ghosts.png")
+            PictureBox2.Image = Image.FromFile("Images/Call of Duty Ghosts.png")
             Label2.Text = "Choose Call of Duty Ghosts guns and sniper to be played in Call of Duty 4 game"
         End If
 
         If ComboBox2.SelectedIndex = 1 Then
-            PictureBox2.Image = Image.FromFile("Images\M9A1.png")
+            PictureBox2.Image = Image.FromFile("Images/M9A1.png")
             Label2.Text = "In game: USP.45 (without attachement, silencer)"
 
             Dim sourceFile3 As String = "Guns Update\M9A1\zz_weapons.iwd"
@@ -174,7 +174,7 @@ Public Class Form1
         End If
 
         If ComboBox2.SelectedIndex = 2 Then
-            PictureBox2.Image = Image.FromFile("Images\P226.png")
+            PictureBox2.Image = Image.FromFile("Images/P226.png")
             Label2.Text = "In game: USP.45 (without attachement, silencer)"
 
             Dim sourceFile3 As String = "Guns Update\P226\zz_weapons.iwd"
@@ -184,7 +184,7 @@ Public Class Form1
         End If
 
         If ComboBox2.SelectedIndex = 3 Then
-            PictureBox2.Image = Image.FromFile("Images\L115A3.png")
+            PictureBox2.Image = Image.FromFile("Images/L115A3.png")
             Label2.Text = "In game: USP.45 (without attachement, silencer), Desert Eagle without attachement, Desert Eagle (gold)"
 
             Dim sourceFile3 As String = "Snipers Update\L115A3\zz_weapons.iwd"
@@ -194,7 +194,7 @@ Public Class Form1
         End If
 
         If ComboBox2.SelectedIndex = 4 Then
-            PictureBox2.Image = Image.FromFile("Images\USR.png")
+            PictureBox2.Image = Image.FromFile("Images/USR.png")
             Label2.Text = "In game: USP.45 (without attachement, silencer), Desert Eagle without attachement, Desert Eagle (gold)"
 
             Dim sourceFile3 As String = "Snipers Update\USR\zz_weapons.iwd"
