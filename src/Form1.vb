@@ -17,11 +17,14 @@ Public Class Form1
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         ' With On Error Resume Next, a missing picture, a failed delete or a failed copy only
-        ' skips that statement and the handler carries on. The label text is still set, so it can
-        ' describe a pack that was not copied.
+        ' skips that statement and the handler carries on. The label then tells the error at the
+        ' end, so it does not describe a pack that was not copied.
         On Error Resume Next
         Dim sourceFile2 As String
         Dim destinationFile2 As String
+        ' The picture shown before is released, so its file is not held open.
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
+        PictureBox1.Image = Nothing
         ' Index 0 only shows the intro. It does not remove a pack copied earlier.
         If ComboBox1.SelectedIndex = 0 Then
             PictureBox1.Image = Image.FromFile("Images/Call of Duty Ghosts.png")
@@ -141,6 +144,7 @@ Public Class Form1
             IO.File.Delete(destinationFile2)
             IO.File.Copy(sourceFile2, destinationFile2)
         End If
+        If Err.Number <> 0 Then Label1.Text = Err.Description
         
     End Sub
 
@@ -155,6 +159,8 @@ Public Class Form1
         ' This handler has no error trap, so a missing picture or pack throws here. Indexes 1–2
         ' read from Guns Update and 3–4 from Snipers Update, matching the line order of the list
         ' file.
+        If PictureBox2.Image IsNot Nothing Then PictureBox2.Image.Dispose()
+        PictureBox2.Image = Nothing
         If ComboBox2.SelectedIndex = 0 Then
             PictureBox2.Image = Image.FromFile("Images/Call of Duty Ghosts.png")
             Label2.Text = "Choose Call of Duty Ghosts guns and sniper to be played in Call of Duty 4 game"

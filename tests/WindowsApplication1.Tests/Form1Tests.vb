@@ -42,8 +42,10 @@ Public Class Form1Tests
             Assert.NotNull(form.PictureBox1.Image)
             Assert.StartsWith("In game: MP5 (all attachments) and AK-74u", form.Label1.Text)
             AssertHolds("zz_weapons.iwd", "Weapons Update/CBJ-MS")
+            Dim shown = form.PictureBox1.Image
             form.ComboBox1.SelectedIndex = 11
             AssertHolds("zz_weapons.iwd", "Weapons Update/MTAR-X")
+            Assert.Throws(Of ArgumentException)(Function() shown.Width)
             form.PictureBox1.Image = Nothing
             form.ComboBox1.SelectedIndex = 0
             Assert.NotNull(form.PictureBox1.Image)
@@ -63,7 +65,9 @@ Public Class Form1Tests
             Assert.NotNull(form.PictureBox2.Image)
             Assert.Equal("In game: USP.45 (without attachement, silencer)", form.Label2.Text)
             AssertHolds("zzz_weapons.iwd", "Guns Update/P226")
+            Dim shown = form.PictureBox2.Image
             form.ComboBox2.SelectedIndex = 3
+            Assert.Throws(Of ArgumentException)(Function() shown.Width)
             AssertHolds("zzz_weapons.iwd", "Snipers Update/L115A3")
             AssertHolds("zz_weapons.iwd", "Weapons Update/AK-12")
         End Using
@@ -83,14 +87,14 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub MissingPackIsSkippedByTheFirstListAndThrowsInTheSecond()
+    Public Sub MissingPackIsToldByTheFirstListAndThrowsInTheSecond()
         WorkingFolder()
         File.Delete("Weapons Update/CBJ-MS/zz_weapons.iwd")
         File.Delete("Guns Update/M9A1/zz_weapons.iwd")
         Using form As New Form1
             form.Show()
             form.ComboBox1.SelectedIndex = 1
-            Assert.StartsWith("In game: MP5 (all attachments)", form.Label1.Text)
+            Assert.Contains("CBJ-MS", form.Label1.Text)
             Assert.False(File.Exists("zz_weapons.iwd"))
             Assert.Throws(Of FileNotFoundException)(Sub() form.ComboBox2.SelectedIndex = 1)
         End Using
